@@ -840,7 +840,7 @@ Public Class FrmIntrusionIdentikit
                     ' file. LoadCmbSysRpeCompare fills the combo in order, so this depends on that
                     ' order.
                     If (CmbSysRpeCompare.SelectedIndex = 0) Then
-                        hasOne = SelectedElementFromTreeView.SaveDifference(CSCOMOBJECTLib.ElementDataTypeEnum.ELEMENT_DATA_CS_FILE, CSCOMOBJECTLib.ElementDataTypeEnum.ELEMENT_DATA_LIVE_FILE, "", TxtStatus.Text)
+                        hasOne = SelectedElementFromTreeView.SaveDifference(CSCOMOBJECTLib.ElementDataTypeEnum.Snapshotdata, CSCOMOBJECTLib.ElementDataTypeEnum.Newsysdata, "", TxtStatus.Text)
                         Dim mFnList As FrmIntrusionIdentikit.fnList = New FrmIntrusionIdentikit.fnList(TxtStatus.Text, oneNode.Text)
                         fnLists.Add(mFnList)
                         LstDifferences.Items.Add(oneNode.Text)
@@ -853,8 +853,8 @@ Public Class FrmIntrusionIdentikit
                         End If
                     Else
                         Dim tmpCSfilename As String = MyElementCmb.GetDataFile()
-                        hasOne = SelectedElementFromTreeView.SaveDifference(CSCOMOBJECTLib.ElementDataTypeEnum.ELEMENT_DATA_CS_FILE, _
-                                                                            CSCOMOBJECTLib.ElementDataTypeEnum.ELEMENT_DATA_SELECTED_CS_FILE, _
+                        hasOne = SelectedElementFromTreeView.SaveDifference(CSCOMOBJECTLib.ElementDataTypeEnum.Snapshotdata, _
+                                                                            CSCOMOBJECTLib.ElementDataTypeEnum.UserFile, _
                                                                             tmpCSfilename, TxtStatus.Text)
                         Dim mFnList As FrmIntrusionIdentikit.fnList = New FrmIntrusionIdentikit.fnList(TxtStatus.Text, oneNode.Text)
                         fnLists.Add(mFnList)
@@ -1075,11 +1075,11 @@ Public Class FrmIntrusionIdentikit
         MyElement = MyElementGroup.CreateElementInstanceByIdx(ElementIndex)
 
         If LstSnapshotList.SelectedIndex = 0 Then
-            MyElement.SaveTextData(CSCOMOBJECTLib.ElementDataTypeEnum.ELEMENT_DATA_LIVE_FILE, _
-            CSCOMOBJECTLib.ElementTextTypeEnum.ELEMENT_TEXT_OBJECT_NAME, "", ElementStroeLocation, TxtRegPath.Text)
+            MyElement.SaveTextData(CSCOMOBJECTLib.ElementDataTypeEnum.Newsysdata, _
+            CSCOMOBJECTLib.ElementTextTypeEnum.XMLData, "", ElementStroeLocation, TxtRegPath.Text)
         Else
-            MyElement.SaveTextData(CSCOMOBJECTLib.ElementDataTypeEnum.ELEMENT_DATA_CS_FILE, _
-            CSCOMOBJECTLib.ElementTextTypeEnum.ELEMENT_TEXT_OBJECT_NAME, "", ElementStroeLocation, TxtRegPath.Text)
+            MyElement.SaveTextData(CSCOMOBJECTLib.ElementDataTypeEnum.Snapshotdata, _
+            CSCOMOBJECTLib.ElementTextTypeEnum.XMLData, "", ElementStroeLocation, TxtRegPath.Text)
 
         End If
 
@@ -1198,11 +1198,11 @@ Public Class FrmIntrusionIdentikit
         End If
 
         If LstSnapshotList.SelectedIndex = 0 Then
-            MyElement.SaveTextData(CSCOMOBJECTLib.ElementDataTypeEnum.ELEMENT_DATA_LIVE_FILE, _
-            CSCOMOBJECTLib.ElementTextTypeEnum.ELEMENT_TEXT_VALUE, TxtRegPath.Text, ElementStroeLocation, "ValueList.xml")
+            MyElement.SaveTextData(CSCOMOBJECTLib.ElementDataTypeEnum.Newsysdata, _
+            CSCOMOBJECTLib.ElementTextTypeEnum.ValueList, TxtRegPath.Text, ElementStroeLocation, "ValueList.xml")
         Else
-            MyElement.SaveTextData(CSCOMOBJECTLib.ElementDataTypeEnum.ELEMENT_DATA_CS_FILE, _
-            CSCOMOBJECTLib.ElementTextTypeEnum.ELEMENT_TEXT_VALUE, TxtRegPath.Text, ElementStroeLocation, "ValueList.xml")
+            MyElement.SaveTextData(CSCOMOBJECTLib.ElementDataTypeEnum.Snapshotdata, _
+            CSCOMOBJECTLib.ElementTextTypeEnum.ValueList, TxtRegPath.Text, ElementStroeLocation, "ValueList.xml")
 
         End If
 

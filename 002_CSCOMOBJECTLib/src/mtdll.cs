@@ -304,6 +304,12 @@ namespace CSCOMOBJECTLib {
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
     public class SnapshotManagerClass : ISnapshotManager, SnapshotManager, _ICSEvents_Event {
         
+        public virtual extern event _ICSEvents_ProcessStartEventHandler ProcessStart;
+        
+        public virtual extern event _ICSEvents_SetProgressEventHandler SetProgress;
+        
+        public virtual extern event _ICSEvents_ProcessStopEventHandler ProcessStop;
+        
         /// <summary>
         /// InternalCall with extern means the runtime supplies the body by forwarding the call to
         /// the COM object. The DispId and marshalling attributes here must stay identical to those
