@@ -15,7 +15,7 @@ Imports System.Xml
 Public Class FrmIntrusionIdentikit
     Inherits System.Windows.Forms.Form
 
-    Public mySnapshotComobj As CSCOMOBJECTLib.SnapshotManager = New CSCOMOBJECTLib.SnapshotManagerClass() 'variable for snapshot manager
+    Public mySnapshotComobj As CSCOMOBJECTLib.SnapshotManager = CreateObject("CSComObject.SnapshotManager") 'variable for snapshot manager
     Public LastSelectedViewSnapshot As String 'a global var used by view registry to save last selected snapshot.
     ''' <summary>
     ''' Written as the Ver attribute of CS2007Info.xml and compared with getVerNum at load.
