@@ -4,9 +4,10 @@
 Public Class About_ConfigSafe_V8
 
     Private Sub About_ConfigSafe_V8_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Text = "About " & My.Application.Info.ProductName
-        LabProductName.Text = My.Application.Info.ProductName
-        LabVersion.Text = "Version " & My.Application.Info.Version.ToString(3)
+        Dim info As New ApplicationServices.AssemblyInfo(GetType(About_ConfigSafe_V8).Assembly)
+        Me.Text = "About " & info.ProductName
+        LabProductName.Text = info.ProductName
+        LabVersion.Text = "Version " & info.Version.ToString(3)
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
