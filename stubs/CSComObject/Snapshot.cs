@@ -115,9 +115,7 @@ namespace CSComObject
         {
             if (snapshot.IndexFile == null)
             {
-                string file = Path.Combine(Store.DataFolder, "Live", (int)type + "_" + Math.Abs(Name.GetHashCode()) + ".xml");
-                Store.Save(LiveData(), file);
-                return file;
+                throw new NotSupportedException("The live system keeps no data file.");
             }
             return Path.Combine(Path.GetDirectoryName(snapshot.IndexFile), (string)definition.Attribute("file"));
         }
