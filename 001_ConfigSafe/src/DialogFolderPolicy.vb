@@ -83,11 +83,8 @@ Public Class DialogFolderPolicy
             If ElementFilterCount <> 0 Then
                 For i As Integer = 0 To ElementFilterCount - 1
                     ElementFilterName = FrmIntrusionIdentikit.mySnapshotComobj.GetPolicyElementFilterName("Custom Policy", 2, ElementName, i)
-                    ' The last character of each engine filter name is dropped before it is
-                    ' wrapped. A 5-character name keeps its first 4, shown as " <abcd>". An empty
-                    ' name makes Substring throw.
+                    ' Each engine filter name is wrapped whole, so "txt" is shown as " <txt>".
                     L = ElementFilterName.Length
-                    ElementFilterName = ElementFilterName.Substring(0, L - 1)
                     ElementFilterName = " <" + ElementFilterName + ">"
                     ElementFilterList = ElementFilterList + ElementFilterName
                 Next
