@@ -170,7 +170,7 @@ namespace TaskScheduler
             task.Creator = (string)x.Attribute("Creator");
             task.WorkingDirectory = (string)x.Attribute("WorkingDirectory");
             task.Flags = (TaskFlags)Enum.Parse(typeof(TaskFlags), (string)x.Attribute("Flags"));
-            task.MaxRunTime = TimeSpan.Parse((string)x.Attribute("MaxRunTime"), CultureInfo.InvariantCulture);
+            task.MaxRunTime = (TimeSpan)x.Attribute("MaxRunTime");
             task.Priority = (ProcessPriorityClass)Enum.Parse(typeof(ProcessPriorityClass), (string)x.Attribute("Priority"));
             task.AccountName = (string)x.Attribute("AccountName");
             task.Triggers.AddRange(x.Elements().Select(Trigger.FromXml));
@@ -182,6 +182,19 @@ namespace TaskScheduler
     public abstract class Trigger
     {
         internal abstract XElement ToXml();
+
+        /// <summary>A time of day that no clock shows is refused, as the scheduler refuses it.</summary>
+        internal static void CheckTime(short hour, short minute)
+        {
+            if (hour < 0 || hour > 23)
+            {
+                throw new ArgumentOutOfRangeException("hour", hour, "The hour must be from 0 to 23.");
+            }
+            if (minute < 0 || minute > 59)
+            {
+                throw new ArgumentOutOfRangeException("minutes", minute, "The minute must be from 0 to 59.");
+            }
+        }
 
         internal static Trigger FromXml(XElement x)
         {
@@ -233,6 +246,7 @@ namespace TaskScheduler
     {
         public DailyTrigger(short hour, short minutes, short daysInterval)
         {
+            CheckTime(hour, minutes);
             Hour = hour;
             Minute = minutes;
             DaysInterval = daysInterval;
@@ -253,6 +267,7 @@ namespace TaskScheduler
     {
         public WeeklyTrigger(short hour, short minutes, DaysOfTheWeek daysOfTheWeek)
         {
+            CheckTime(hour, minutes);
             Hour = hour;
             Minute = minutes;
             WeekDays = daysOfTheWeek;
@@ -273,6 +288,7 @@ namespace TaskScheduler
     {
         public MonthlyTrigger(short hour, short minutes, int[] daysOfMonth)
         {
+            CheckTime(hour, minutes);
             Hour = hour;
             Minute = minutes;
             Days = daysOfMonth;
