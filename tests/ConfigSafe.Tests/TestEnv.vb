@@ -40,6 +40,13 @@ Module TestEnv
         Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
     End Function
 
+    ''' <summary>
+    ''' Calls a form's Private event handler as the event would, with the form as sender.
+    ''' </summary>
+    Public Sub ClickOn(ByVal target As Object, ByVal handler As String)
+        CallPrivate(target, handler, target, EventArgs.Empty)
+    End Sub
+
     Public Sub SetPrivate(ByVal target As Object, ByVal name As String, ByVal value As Object)
         target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(target, value)
     End Sub
@@ -63,18 +70,30 @@ Module TestEnv
     ''' the texts it holds (Mono's message box keeps its message in a field).
     ''' </summary>
     Public Function AnswerNextBox(ByVal answer As DialogResult, ByVal action As Action) As String
-        Dim seen As String = Nothing
+        Return AnswerBoxes(action, Sub(box) box.DialogResult = answer)
+    End Function
+
+    ''' <summary>
+    ''' Runs the action and hands each modal box it opens, in turn, to the next answer, as a user
+    ''' would work it. Returns what every box showed, in order.
+    ''' </summary>
+    Public Function AnswerBoxes(ByVal action As Action, ByVal ParamArray answers() As Action(Of Form)) As String
+        Dim seen As New List(Of String)
         Dim timer As New Timer With {.Interval = 200}
         AddHandler timer.Tick, Sub()
+                                   If seen.Count >= answers.Length Then
+                                       timer.Stop()
+                                       Return
+                                   End If
                                    Dim box As Form = Application.OpenForms(Application.OpenForms.Count - 1)
-                                   seen = box.Text & " " & String.Join(" ", box.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) f.GetValue(box)))
-                                   timer.Stop()
-                                   box.DialogResult = answer
+                                   seen.Add(box.Text & " " & String.Join(" ", box.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) f.GetValue(box))))
+                                   ' Posted, so that this tick ends and the boxes the answer opens are answered too.
+                                   box.BeginInvoke(answers(seen.Count - 1), box)
                                End Sub
         timer.Start()
         action()
         timer.Stop()
-        Return seen
+        Return String.Join(" | ", seen)
     End Function
 
     ''' <summary>
