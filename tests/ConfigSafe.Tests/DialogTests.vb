@@ -142,7 +142,7 @@ Public Class DialogTests
     ''' <summary>
     ''' A schedule dialog with the name, a weekly trigger and the time typed in, on a new task folder.
     ''' </summary>
-    Private Shared Function NewWeeklySchedule(ByVal name As String, ByVal hour As String) As DialogSchedule
+    Private Shared Function NewSchedule(ByVal name As String, ByVal hour As String) As DialogSchedule
         Dim folder As String = NewDataFolder()
         NewMainForm(folder)
         Environment.SetEnvironmentVariable("TASKSCHEDULER_FOLDER", Path.Combine(folder, "Tasks"))
@@ -158,7 +158,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub ScheduleNeedsAPasswordThenSavesAConfigSafeTaskRunningTheScheduler()
-        Dim dialog As DialogSchedule = NewWeeklySchedule("Nightly", "5")
+        Dim dialog As DialogSchedule = NewSchedule("Nightly", "5")
 
         Assert.Contains("password", AnswerNextBox(DialogResult.OK, Sub() ClickOn(dialog, "OK_Button_Click")))
         Assert.Empty(New Scheduler().Tasks)
@@ -177,7 +177,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub ScheduleRefusesAnHourOver23AndSavesNothing()
-        Dim dialog As DialogSchedule = NewWeeklySchedule("Nightly", "24")
+        Dim dialog As DialogSchedule = NewSchedule("Nightly", "24")
         dialog.TxtPassword.Text = "secret"
 
         Dim shown As String = AnswerBoxes(Sub() ClickOn(dialog, "OK_Button_Click"),
@@ -191,7 +191,7 @@ Public Class DialogTests
     <Fact>
     Public Sub WeeklyDayListMapsEachDayToTheSameSchedulerDay()
         For day As Integer = 0 To 6
-            Dim dialog As DialogSchedule = NewWeeklySchedule("Day", "5")
+            Dim dialog As DialogSchedule = NewSchedule("Day", "5")
             dialog.CmbDayOfTheWeek.SelectedIndex = day
             Dim chosen As String = dialog.CmbDayOfTheWeek.Text
             dialog.TxtPassword.Text = "secret"
@@ -200,6 +200,24 @@ Public Class DialogTests
             Dim trigger As WeeklyTrigger = New Scheduler().Tasks("Day (ConfigSafe)").Triggers.Single()
             Assert.Equal(chosen, trigger.WeekDays.ToString())
         Next
+    End Sub
+
+    <Fact>
+    Public Sub DailyAndMonthlyTriggersTakeTheHourMinuteAndDayBoxes()
+        Dim daily As DialogSchedule = NewSchedule("Daily", "6")
+        daily.RdoDaily.Checked = True
+        daily.TxtPassword.Text = "secret"
+        ClickOn(daily, "OK_Button_Click")
+        Dim everyDay As DailyTrigger = New Scheduler().Tasks("Daily (ConfigSafe)").Triggers.Single()
+        Assert.Equal("6:30 every 1", everyDay.Hour & ":" & everyDay.Minute & " every " & everyDay.DaysInterval)
+
+        Dim monthly As DialogSchedule = NewSchedule("Monthly", "7")
+        monthly.RdoMonthly.Checked = True
+        monthly.CmbDayOfTheMonth.SelectedIndex = 14
+        monthly.TxtPassword.Text = "secret"
+        ClickOn(monthly, "OK_Button_Click")
+        Dim everyMonth As MonthlyTrigger = New Scheduler().Tasks("Monthly (ConfigSafe)").Triggers.Single()
+        Assert.Equal("7:30 on 15", everyMonth.Hour & ":" & everyMonth.Minute & " on " & String.Join(",", everyMonth.Days))
     End Sub
 
     <Fact>
