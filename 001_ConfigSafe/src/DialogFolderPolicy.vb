@@ -55,7 +55,6 @@ Public Class DialogFolderPolicy
         Dim Index As Integer
         Dim FiletypeTBox As TextBox
         Dim FolderTBox As TextBox
-        Dim L As Integer
 
         ' Every engine call uses the same policy name and category, so loading and saving act on
         ' the same list.
@@ -84,7 +83,6 @@ Public Class DialogFolderPolicy
                 For i As Integer = 0 To ElementFilterCount - 1
                     ElementFilterName = FrmIntrusionIdentikit.mySnapshotComobj.GetPolicyElementFilterName("Custom Policy", 2, ElementName, i)
                     ' Each engine filter name is wrapped whole, so "txt" is shown as " <txt>".
-                    L = ElementFilterName.Length
                     ElementFilterName = " <" + ElementFilterName + ">"
                     ElementFilterList = ElementFilterList + ElementFilterName
                 Next

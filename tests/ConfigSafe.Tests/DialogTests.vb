@@ -12,11 +12,6 @@ Public Class DialogTests
         Return items.Cast(Of Object)().Select(Function(item) item.ToString()).ToArray()
     End Function
 
-    Private Shared Function Take(ByVal engine As CSCOMOBJECTLib.SnapshotManager, ByVal name As String) As String
-        engine.CreateSnapshot(name, engine.GetProfileProperty("DefStoreLocation"), "Custom Policy", 0)
-        Return name
-    End Function
-
 #Region "Snapshots"
 
     <Fact>
@@ -51,7 +46,7 @@ Public Class DialogTests
         Dim folder As String = NewDataFolder()
         SetTestKey("Blue")
         Dim engine = NewEngine()
-        Take(engine, "Monday")
+        TakeSnapshot(engine, "Monday")
         SetTestKey("Red")
         Dim form As FrmIntrusionIdentikit = NewMainForm(folder)
         Dim offered As String() = Nothing
@@ -74,7 +69,7 @@ Public Class DialogTests
         Dim folder As String = NewDataFolder()
         SetTestKey("Blue")
         Dim engine = NewEngine()
-        Take(engine, "Monday")
+        TakeSnapshot(engine, "Monday")
         Dim form As FrmIntrusionIdentikit = NewMainForm(folder)
         CallPrivate(form, "ViewRegistry")
         For Each answer As DialogResult In {DialogResult.No, DialogResult.Yes}
@@ -97,7 +92,7 @@ Public Class DialogTests
         NewDataFolder()
         SetTestKey("Blue")
         Dim engine = NewEngine()
-        engine.RestoreSnapshot(Take(engine, "Monday"))
+        engine.RestoreSnapshot(TakeSnapshot(engine, "Monday"))
         Dim dialog As New DialogSnapshotProperties
         ClickOn(dialog, "DialogSnapshotProperties_Load")
 

@@ -11,7 +11,7 @@ Public Class EngineRulesTests
         Dim engine = NewEngine()
         engine.SetProfileProperty("MaxShaphots", 2)
         For Each name As String In {"One", "Two", "Three"}
-            engine.CreateSnapshot(name, engine.GetProfileProperty("DefStoreLocation"), "Custom Policy", 0)
+            TakeSnapshot(engine, name)
         Next
 
         Assert.Equal(3, engine.GetSnapshotCount())
@@ -27,7 +27,7 @@ Public Class EngineRulesTests
         Dim folder As String = NewDataFolder()
         SetTestKey("Blue")
         Dim engine = NewEngine()
-        engine.CreateSnapshot("Monday", engine.GetProfileProperty("DefStoreLocation"), "Custom Policy", 0)
+        TakeSnapshot(engine, "Monday")
         Dim snapshot As CSCOMOBJECTLib.Snapshot = engine.CreateSnapshotInstance("Monday", 0)
         Dim element As CSCOMOBJECTLib.Element = snapshot.CreateElementGroupInstance(CSCOMOBJECTLib.ElementGroupTypeEnum.Reginfo).CreateElementInstanceByIdx(0)
         Dim result As String = Path.Combine(folder, "result.xml")

@@ -23,7 +23,7 @@ Public Class MainWindowTests
         Dim folder As String = NewDataFolder()
         SetTestKey("Blue")
         Dim engine = NewEngine()
-        engine.CreateSnapshot("Monday", engine.GetProfileProperty("DefStoreLocation"), "Custom Policy", 0)
+        TakeSnapshot(engine, "Monday")
         Dim form As FrmIntrusionIdentikit = NewMainForm(folder)
 
         CallPrivate(form, "ViewRegistry")
@@ -50,9 +50,9 @@ Public Class MainWindowTests
         Dim opened As String = FakeOpener(folder)
         SetTestKey("Blue")
         Dim engine = NewEngine()
-        engine.CreateSnapshot("Monday", engine.GetProfileProperty("DefStoreLocation"), "Custom Policy", 0)
+        TakeSnapshot(engine, "Monday")
         SetTestKey("Red")
-        engine.CreateSnapshot("Tuesday", engine.GetProfileProperty("DefStoreLocation"), "Custom Policy", 0)
+        TakeSnapshot(engine, "Tuesday")
         Dim form As FrmIntrusionIdentikit = NewMainForm(folder)
 
         CallPrivate(form, "CompareDifferences")
@@ -80,7 +80,7 @@ Public Class MainWindowTests
         Dim folder As String = NewDataFolder()
         SetTestKey("Blue")
         Dim engine = NewEngine()
-        engine.CreateSnapshot("Monday", engine.GetProfileProperty("DefStoreLocation"), "Custom Policy", 0)
+        TakeSnapshot(engine, "Monday")
         Dim form As FrmIntrusionIdentikit = NewMainForm(folder)
         CallPrivate(form, "CompareDifferences")
         form.LstSnapshotList.SelectedIndex = 0

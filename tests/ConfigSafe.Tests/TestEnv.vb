@@ -36,6 +36,14 @@ Module TestEnv
         Return engine
     End Function
 
+    ''' <summary>
+    ''' Takes a snapshot of the Custom Policy in the profile's store location and returns its name.
+    ''' </summary>
+    Public Function TakeSnapshot(ByVal engine As CSCOMOBJECTLib.SnapshotManager, ByVal name As String) As String
+        engine.CreateSnapshot(name, engine.GetProfileProperty("DefStoreLocation"), "Custom Policy", 0)
+        Return name
+    End Function
+
     Public Function CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
         Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
     End Function
