@@ -7,6 +7,12 @@ Imports TaskScheduler
 ''' rules those jobs rest on.
 ''' </summary>
 Public Class DialogTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ReleaseForms()
+    End Sub
+
 
     Private Shared Function Names(ByVal items As IEnumerable) As String()
         Return items.Cast(Of Object)().Select(Function(item) item.ToString()).ToArray()

@@ -6,6 +6,12 @@ Imports ConfigSafe
 ''' trial notice reports the button used.
 ''' </summary>
 Public Class LicenseTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ReleaseForms()
+    End Sub
+
 
     <Fact>
     Public Sub ValidatorRefusesStoredAndEvaluationKeys()

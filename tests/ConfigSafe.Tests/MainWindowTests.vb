@@ -2,6 +2,12 @@
 ''' The main window's jobs (4, 5, 6, 16), through the form's own handlers with the engine stand-in.
 ''' </summary>
 Public Class MainWindowTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ReleaseForms()
+    End Sub
+
 
     <Fact>
     Public Sub FirstRunSetupWritesInstallerDataAndBatchAndReadsVersionBack()

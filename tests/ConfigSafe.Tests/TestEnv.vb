@@ -44,6 +44,21 @@ Module TestEnv
         Return name
     End Function
 
+    ''' <summary>
+    ''' The boxes AnswerBoxes has answered since the last ReleaseForms.
+    ''' </summary>
+    Private ShownBoxes As New List(Of Form)
+
+    ''' <summary>
+    ''' Disposes the boxes a test opened while the drawing library is still up. Left to the end of
+    ''' the run, Mono finalizes them as the test domain unloads, a box's owner then lays itself out
+    ''' and throws, and the runner dies before it writes its results.
+    ''' </summary>
+    Public Sub ReleaseForms()
+        ShownBoxes.ForEach(Sub(box) box.Dispose())
+        ShownBoxes.Clear()
+    End Sub
+
     Public Function CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
         Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)
     End Function
@@ -94,6 +109,7 @@ Module TestEnv
                                        Return
                                    End If
                                    Dim box As Form = Application.OpenForms(Application.OpenForms.Count - 1)
+                                   ShownBoxes.Add(box)
                                    seen.Add(box.Text & " " & String.Join(" ", box.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) f.GetValue(box))))
                                    ' Posted, so that this tick ends and the boxes the answer opens are answered too.
                                    box.BeginInvoke(answers(seen.Count - 1), box)
