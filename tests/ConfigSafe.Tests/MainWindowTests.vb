@@ -82,6 +82,27 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub CompareWithTheFirstEntryComparesAgainstTheLiveSystem()
+        Dim folder As String = NewDataFolder()
+        FakeOpener(folder)
+        SetTestKey("Blue")
+        Dim engine = NewEngine()
+        TakeSnapshot(engine, "Monday")
+        SetTestKey("Red")
+        Dim form As FrmIntrusionIdentikit = NewMainForm(folder)
+
+        CallPrivate(form, "CompareDifferences")
+        form.LstSnapshotList.SelectedIndex = form.LstSnapshotList.FindStringExact("Monday")
+        form.CmbSysRpeCompare.SelectedIndex = 0
+        form.TreeViewSysRptCompare.Nodes(0).Nodes(0).Checked = True
+        CallPrivate(form, "BtnSysRptCompare_Click", form, EventArgs.Empty)
+
+        Dim results As String() = Directory.GetFiles(Path.Combine(folder, "csworkingdir", "Difference"))
+        Assert.Single(results)
+        Assert.Contains("status=""changed"" data=""Red"" olddata=""Blue""", File.ReadAllText(results(0)))
+    End Sub
+
+    <Fact>
     Public Sub CompareWithNothingTickedShowsItsMessage()
         Dim folder As String = NewDataFolder()
         SetTestKey("Blue")
