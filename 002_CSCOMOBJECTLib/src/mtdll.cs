@@ -8,7 +8,7 @@ namespace CSCOMOBJECTLib {
     /// gives callers both the method surface and the event surface through one reference.
     /// </summary>
     [System.Runtime.InteropServices.CoClassAttribute(typeof(SnapshotManagerClass))]
-    [System.Runtime.InteropServices.GuidAttribute("942CE7D0-449D-4473-8CF5-039AB5F7F250")]
+    [System.Runtime.InteropServices.GuidAttribute("501A2ACF-14EF-405A-9330-26B0930A1BE2")]
     [System.Runtime.InteropServices.ComImportAttribute()]
     public interface SnapshotManager : ISnapshotManager, _ICSEvents_Event {
     }
