@@ -571,10 +571,10 @@ Public Class FrmIntrusionIdentikit
         RadRegstry.Checked = True
 
         ' ActionItemNum was set above, so SetSelected raises SelectedIndexChanged and runs
-        ' LstCompareDifferencesAction for the preselected snapshot. FindString matches by
-        ' case-insensitive prefix, so "Snap1" can select an earlier "Snap10".
-        If (LastSelectedViewSnapshot <> "") And (LstSnapshotList.FindString(LastSelectedViewSnapshot) <> -1) Then
-            LstSnapshotList.SetSelected(LstSnapshotList.FindString(LastSelectedViewSnapshot), True)
+        ' LstCompareDifferencesAction for the preselected snapshot. FindStringExact matches the
+        ' whole name, ignoring case, so "Snap1" does not select an earlier "Snap10".
+        If (LastSelectedViewSnapshot <> "") And (LstSnapshotList.FindStringExact(LastSelectedViewSnapshot) <> -1) Then
+            LstSnapshotList.SetSelected(LstSnapshotList.FindStringExact(LastSelectedViewSnapshot), True)
         End If
         TxtStatus.Text = LocalRM.GetString("FrmIntrusionIdentikit.TxtStatus_TEXT_1")
     End Sub
@@ -700,8 +700,7 @@ Public Class FrmIntrusionIdentikit
             ElementGroupIndex = tmpGroupIndex + 1
         End If
         ' The snapshot name comes from TxtSysRpeComparegetHive, so callers set it first. The close
-        ' at the end uses LstSnapshotList.Text, which is the same name when reached through
-        ' LstCompareDifferencesAction.
+        ' at the end lets go of that same snapshot, also when it was opened from a browsed file.
         Dim tmpSnapname As String = TxtSysRpeComparegetHive.Text
         LstMySnapshot = mySnapshotComobj.CreateSnapshotInstance(tmpSnapname, 0)
         CompareDiffSnapshotNameCmb = tmpSnapname
@@ -716,7 +715,7 @@ Public Class FrmIntrusionIdentikit
         Next
 
         TreeViewSysRptCompare.ExpandAll()
-        mySnapshotComobj.CloseSnapshot(LstSnapshotList.Text)
+        mySnapshotComobj.CloseSnapshot(tmpSnapname)
     End Sub
 
     Private Sub TreeViewSysRptCompare_AfterCheck(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeViewSysRptCompare.AfterCheck
@@ -761,7 +760,7 @@ Public Class FrmIntrusionIdentikit
         Dim ElementIndexCmb, elementIndexLst As Integer
         Dim ElementNameCmb As String
 
-        Dim MyElementCmb As CSCOMOBJECTLib.Element 'Declare a Element 
+        Dim MyElementCmb As CSCOMOBJECTLib.Element = Nothing 'Declare a Element 
         Dim myElementGroupCmb As CSCOMOBJECTLib.ElementGroup
         Dim mySnapshotCmb As CSCOMOBJECTLib.Snapshot 'Declare a Profile 
         Dim hasOne As Boolean
@@ -810,7 +809,9 @@ Public Class FrmIntrusionIdentikit
                     TxtStatus.Text = oneNode.Text
                     Dim tmpstr As String = TxtStatus.Text + LocalRM.GetString("FrmIntrusionIdentikit.TxtStatus_TEXT_4")
 
-                    ' Processes the element group list (Real element)
+                    ' Processes the element group list (Real element). -1 stays when the element
+                    ' is not found.
+                    elementIndexLst = -1
                     Dim tmpccountLst As Integer = LstMyElementGroup.GetElementCount()
                     For I = 0 To tmpccountLst - 1 Step 1
                         Dim ElementNameLst As String = LstMyElementGroup.GetElementName(I)
@@ -821,6 +822,7 @@ Public Class FrmIntrusionIdentikit
                     Next
 
                     ' Processes the Combo Box element group (Selection from which a snapshot to compare)
+                    ElementIndexCmb = -1
                     ElementCountCmb = myElementGroupCmb.GetElementCount()
                     For I = 0 To ElementCountCmb - 1 Step 1
                         ElementNameCmb = myElementGroupCmb.GetElementName(I)
@@ -830,7 +832,11 @@ Public Class FrmIntrusionIdentikit
                         End If
                     Next
 
-                    MyElementCmb = myElementGroupCmb.CreateElementInstanceByIdx(ElementIndexCmb)
+                    ' An element missing from the base snapshot, or from the compared snapshot when
+                    ' that is not the live system, has nothing to be compared with, so it is skipped
+                    ' rather than compared with another element.
+                    If elementIndexLst = -1 Or (ElementIndexCmb = -1 And CmbSysRpeCompare.SelectedIndex <> 0) Then Continue For
+                    If ElementIndexCmb <> -1 Then MyElementCmb = myElementGroupCmb.CreateElementInstanceByIdx(ElementIndexCmb)
                     Dim SelectedElementFromTreeView As CSCOMOBJECTLib.Element = LstMyElementGroup.CreateElementInstanceByIdx(elementIndexLst)
                     ' TxtStatus.Text holds the new result file path. It is read by SaveDifference,
                     ' by fnList and by the Execute call below.
@@ -975,8 +981,8 @@ Public Class FrmIntrusionIdentikit
         ' ActionItemNum was set above, so the selection below raises SelectedIndexChanged and
         ' loads the elements through LoadLstViewRegistryElemrnts. SelectedIndex = 0 requires the
         ' list to hold at least one entry.
-        If (LastSelectedViewSnapshot <> "") And (LstSnapshotList.FindString(LastSelectedViewSnapshot) <> -1) Then
-            LstSnapshotList.SetSelected(LstSnapshotList.FindString(LastSelectedViewSnapshot), True)
+        If (LastSelectedViewSnapshot <> "") And (LstSnapshotList.FindStringExact(LastSelectedViewSnapshot) <> -1) Then
+            LstSnapshotList.SetSelected(LstSnapshotList.FindStringExact(LastSelectedViewSnapshot), True)
         Else
             LstSnapshotList.SelectedIndex = 0
         End If
@@ -1165,8 +1171,10 @@ Public Class FrmIntrusionIdentikit
             Next
         End If
 
-        ' This is an assignment of the InnerText in tags and leaf nodes
-        If oneNode.InnerText <> "" Then
+        ' This is an assignment of the InnerText in tags and leaf nodes. The root element has no
+        ' parent tree node, so no content node is added for it; the elements below it still add
+        ' their own.
+        If oneNode.InnerText <> "" And Not fromNode Is Nothing Then
             oneTreeNode = fromNode.Nodes.Add("Content: " & oneNode.InnerText)
         End If
 

@@ -51,6 +51,24 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ViewShowsTheKeyTreeOfElementDataThatHoldsText()
+        Dim folder As String = NewDataFolder()
+        SetTestKey("Blue")
+        Dim engine = NewEngine()
+        TakeSnapshot(engine, "Monday")
+        Dim dataFile As String = engine.CreateSnapshotInstance("Monday", 0).CreateElementGroupInstance(3).CreateElementInstanceByIdx(0).GetDataFile()
+        File.WriteAllText(dataFile, File.ReadAllText(dataFile).Replace("<PermissionList />", "<PermissionList>none</PermissionList>"))
+        Dim form As FrmIntrusionIdentikit = NewMainForm(folder)
+        CallPrivate(form, "ViewRegistry")
+
+        form.LstSnapshotList.SelectedIndex = 1
+        form.LstViewRegistryElemrnts.SelectedIndex = 0
+
+        Assert.Equal(TestKey, form.ViewRegistryTree.Nodes(0).Text)
+        Assert.Contains("Content: none", form.ViewRegistryTree.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(node) node.Text))
+    End Sub
+
+    <Fact>
     Public Sub CompareListsResultFilesNamingTheChangedValue()
         Dim folder As String = NewDataFolder()
         Dim opened As String = FakeOpener(folder)
@@ -100,6 +118,28 @@ Public Class MainWindowTests
         Dim results As String() = Directory.GetFiles(Path.Combine(folder, "csworkingdir", "Difference"))
         Assert.Single(results)
         Assert.Contains("status=""changed"" data=""Red"" olddata=""Blue""", File.ReadAllText(results(0)))
+    End Sub
+
+    <Fact>
+    Public Sub CompareSkipsAnElementTheComparedSnapshotLacks()
+        Dim folder As String = NewDataFolder()
+        FakeOpener(folder)
+        SetTestKey("Blue")
+        Dim engine = NewEngine()
+        engine.AddPolicyElement("Custom Policy", 3, TestKey & "\Sub")
+        TakeSnapshot(engine, "Monday")
+        engine.DeletePolicyElements("Custom Policy", 3)
+        engine.AddPolicyElement("Custom Policy", 3, TestKey & "\Sub")
+        TakeSnapshot(engine, "Tuesday")
+        Dim form As FrmIntrusionIdentikit = NewMainForm(folder)
+
+        CallPrivate(form, "CompareDifferences")
+        form.LstSnapshotList.SelectedIndex = form.LstSnapshotList.FindStringExact("Monday")
+        form.CmbSysRpeCompare.SelectedIndex = form.CmbSysRpeCompare.FindStringExact("Tuesday")
+        form.TreeViewSysRptCompare.Nodes(0).Checked = True
+        CallPrivate(form, "BtnSysRptCompare_Click", form, EventArgs.Empty)
+
+        Assert.Equal({TestKey & "\Sub"}, form.LstDifferences.Items.Cast(Of String)().ToArray())
     End Sub
 
     <Fact>
