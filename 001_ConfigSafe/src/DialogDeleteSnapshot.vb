@@ -19,11 +19,11 @@ Public Class DialogDeleteSnapshot
         Me.OK_Button.Enabled = False
         'Load snapshot list
         LoadSnapshotList()
-        ' FindString matches a case-insensitive prefix, so the first entry starting with the last
-        ' viewed name is selected. If that was the first snapshot, it was removed and the default
+        ' FindStringExact matches the whole name, ignoring case, so the entry named as the last
+        ' viewed snapshot is selected. If that was the first entry, it was removed and the default
         ' text shows.
-        If ((FrmIntrusionIdentikit.LastSelectedViewSnapshot <> "") And Me.SnapshotList.FindString(FrmIntrusionIdentikit.LastSelectedViewSnapshot) <> -1) Then
-            Me.SnapshotList.SelectedIndex = Me.SnapshotList.FindString(FrmIntrusionIdentikit.LastSelectedViewSnapshot)
+        If ((FrmIntrusionIdentikit.LastSelectedViewSnapshot <> "") And Me.SnapshotList.FindStringExact(FrmIntrusionIdentikit.LastSelectedViewSnapshot) <> -1) Then
+            Me.SnapshotList.SelectedIndex = Me.SnapshotList.FindStringExact(FrmIntrusionIdentikit.LastSelectedViewSnapshot)
         Else
             'Set the default text
             Me.SnapshotList.Text = LocalRM.GetString("DialogDeleteSnapshot.SnapshotList_TEXT")
@@ -72,10 +72,13 @@ Public Class DialogDeleteSnapshot
         Me.Close()
     End Sub
 
-    Private Sub SnapshotList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SnapshotList.SelectedIndexChanged
-        ' OK stays disabled until an item is chosen, and nothing here disables it again.
-        If Me.SnapshotList.SelectedItem <> "" Then
+    Private Sub SnapshotList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SnapshotList.SelectedIndexChanged, SnapshotList.TextChanged
+        ' OK is enabled only while the box holds a listed snapshot's name, so text edited after a
+        ' pick disables it again.
+        If Me.SnapshotList.Items.Contains(Me.SnapshotList.Text) Then
             Me.OK_Button.Enabled = True
+        Else
+            Me.OK_Button.Enabled = False
         End If
     End Sub
 

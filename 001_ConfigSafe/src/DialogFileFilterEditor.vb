@@ -128,6 +128,7 @@ Public Class DialogFileFilterEditor
 
     Private Sub BtnClearFileFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClearFileFilter.Click
         LstFileFilters.Items.Clear()
+        OK_Button.Enabled = False
     End Sub
 
     Private Sub BtnFindItemFieleType_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFindItemFieleType.Click

@@ -109,9 +109,10 @@ Public Class DialogFolderPolicy
 
     Private Sub Clear_Pannels()
         ' The bound is read once, and the item at IniElementCount is removed each time because
-        ' later rows shift down into that index.
+        ' later rows shift down into that index. Disposing a row removes it from the form and
+        ' frees its controls.
         For Index As Integer = Me.IniElementCount To Me.Controls.Count - 1
-            Me.Controls.Remove(Me.Controls.Item(Me.IniElementCount))
+            Me.Controls.Item(Me.IniElementCount).Dispose()
             Me.ElementIndex = Me.ElementIndex - 1
         Next Index
     End Sub
@@ -181,9 +182,9 @@ Public Class DialogFolderPolicy
     Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
         If ElementIndex > 0 Then
             Dim i As Integer
-            ' Removing the selected row shifts the rows below it down to CurrentElementIndex. The
-            ' loop then moves each one up one row height of 25.
-            Me.Controls.Remove(Me.Controls.Item(CurrentElementIndex))
+            ' Disposing the selected row removes it and shifts the rows below it down to
+            ' CurrentElementIndex. The loop then moves each one up one row height of 25.
+            Me.Controls.Item(CurrentElementIndex).Dispose()
             For i = CurrentElementIndex To Me.Controls.Count - 1
                 Dim TopPosition As Integer
                 TopPosition = Me.Controls.Item(i).Top

@@ -67,9 +67,14 @@ Public Class DialogManageProfiles
             xIndex = 1
         End If
 
-        ' Non-numeric or empty text, or a value outside -32768 to 32767, throws here, before any
-        ' profile property is written.
-        xMaxSnap = Convert.ToInt16(TxtMngProMaxSnap.Text)
+        ' Non-numeric or empty text, or a value outside -32768 to 32767, is refused with a message
+        ' before any profile property is written, and the dialog stays open.
+        Dim xMaxSnapShort As Short
+        If Not Short.TryParse(TxtMngProMaxSnap.Text, xMaxSnapShort) Then
+            MsgBox(LocalRM.GetString("DialogManageProfiles.MSG_1"), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
+            Exit Sub
+        End If
+        xMaxSnap = xMaxSnapShort
 
         FrmIntrusionIdentikit.mySnapshotComobj.SetProfileProperty("MaxShaphots", xMaxSnap)
         FrmIntrusionIdentikit.mySnapshotComobj.SetProfileProperty("DefStoreLocation", TxtMngProStoreLoc.Text)

@@ -17,10 +17,11 @@ Public Class DialogRestoreSnapshot
         Call LoadSnapshotList()
 
         'Select the last selected snapshot
-        If FrmIntrusionIdentikit.LastSelectedViewSnapshot <> "" And Me.SnapshotList.FindString(FrmIntrusionIdentikit.LastSelectedViewSnapshot) <> -1 Then
-            ' FindString takes the first item that starts with the saved name, ignoring case.
-            ' Setting SelectedIndex raises SelectedIndexChanged, which enables OK.
-            Me.SnapshotList.SelectedIndex = Me.SnapshotList.FindString(FrmIntrusionIdentikit.LastSelectedViewSnapshot)
+        If FrmIntrusionIdentikit.LastSelectedViewSnapshot <> "" And Me.SnapshotList.FindStringExact(FrmIntrusionIdentikit.LastSelectedViewSnapshot) <> -1 Then
+            ' FindStringExact takes the item whose whole name is the saved name, ignoring case, so
+            ' "Mon" does not select "Monday". Setting SelectedIndex raises SelectedIndexChanged,
+            ' which enables OK.
+            Me.SnapshotList.SelectedIndex = Me.SnapshotList.FindStringExact(FrmIntrusionIdentikit.LastSelectedViewSnapshot)
         Else
             ' This only sets placeholder text. No index is selected, so OK stays disabled until
             ' the user picks a snapshot.
@@ -32,11 +33,14 @@ Public Class DialogRestoreSnapshot
     ''' <summary>
     ''' This event selects a snapshot in the list
     ''' </summary>
-    Private Sub SnapshotList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SnapshotList.SelectedIndexChanged
+    Private Sub SnapshotList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SnapshotList.SelectedIndexChanged, SnapshotList.TextChanged
 
-        ' OK is only ever enabled here. Nothing disables it again after a pick.
-        If Me.SnapshotList.Text <> "" Then
+        ' OK is enabled only while the box holds a listed snapshot's name, so text edited after a
+        ' pick disables it again.
+        If Me.SnapshotList.Items.Contains(Me.SnapshotList.Text) Then
             Me.OK_Button.Enabled = True
+        Else
+            Me.OK_Button.Enabled = False
         End If
     End Sub
 

@@ -84,6 +84,7 @@ Public Class DialogSchedule
                 If HourTrigger > 23 Or HourTrigger < 0 Then
                     OK_Button.Enabled = False
                     MsgBox(LocalRM.GetString("DialogSchedule.MSG_1"), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
+                    Exit Sub
                 Else
                     OK_Button.Enabled = True
                 End If
@@ -93,6 +94,7 @@ Public Class DialogSchedule
                 If MinuteTrigger > 59 Or MinuteTrigger < 0 Then
                     OK_Button.Enabled = False
                     MsgBox(LocalRM.GetString("DialogSchedule.MSG_2"), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
+                    Exit Sub
                 Else
                     OK_Button.Enabled = True
                 End If
@@ -107,6 +109,7 @@ Public Class DialogSchedule
                 If HourTrigger > 23 Or HourTrigger < 0 Then
                     OK_Button.Enabled = False
                     MsgBox(LocalRM.GetString("DialogSchedule.MSG_1"), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
+                    Exit Sub
                 Else
                     OK_Button.Enabled = True
                 End If
@@ -116,13 +119,14 @@ Public Class DialogSchedule
                 If MinuteTrigger > 59 Or MinuteTrigger < 0 Then
                     OK_Button.Enabled = False
                     MsgBox(LocalRM.GetString("DialogSchedule.MSG_2"), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
+                    Exit Sub
                 Else
                     OK_Button.Enabled = True
                 End If
 
                 ' The index is mapped to Sunday through Saturday in that order, so the resource
                 ' list for this box must start with Sunday. Typed text leaves the index at -1,
-                ' which reaches Case Else and adds no weekly trigger.
+                ' which reaches Case Else: no task is saved and OK waits for a day to be picked.
                 Select Case CmbDayOfTheWeek.SelectedIndex
                     Case 0 ' Sunday
                         newTask.Triggers.Add(New WeeklyTrigger(HourTrigger, MinuteTrigger, DaysOfTheWeek.Sunday))
@@ -139,7 +143,9 @@ Public Class DialogSchedule
                     Case 6 ' Saturday
                         newTask.Triggers.Add(New WeeklyTrigger(HourTrigger, MinuteTrigger, DaysOfTheWeek.Saturday))
                     Case Else
+                        OK_Button.Enabled = False
                         MsgBox(LocalRM.GetString("DialogSchedule.MSG_3"), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
+                        Exit Sub
                 End Select
             End If
 
@@ -157,6 +163,7 @@ Public Class DialogSchedule
                 If HourTrigger > 23 Or HourTrigger < 0 Then
                     OK_Button.Enabled = False
                     MsgBox(LocalRM.GetString("DialogSchedule.MSG_1"), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
+                    Exit Sub
                 Else
                     OK_Button.Enabled = True
                 End If
@@ -167,6 +174,7 @@ Public Class DialogSchedule
                 If MinuteTrigger > 59 Or MinuteTrigger < 0 Then
                     OK_Button.Enabled = False
                     MsgBox(LocalRM.GetString("DialogSchedule.MSG_2"), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
+                    Exit Sub
                 Else
                     OK_Button.Enabled = True
                 End If
@@ -209,18 +217,20 @@ Public Class DialogSchedule
         If TxtPassword.Text = "" Then
             MsgBox(LocalRM.GetString("DialogSchedule.MSG_5"), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
         Else
-            ' The suffix is added before the task is created, so "Nightly" becomes the task
-            ' "Nightly (ConfigSafe)".
-            TxtTaskName.Text = TxtTaskName.Text & " (ConfigSafe)"
-            AddTask(TxtTaskName.Text)
+            ' The suffix is added to the task's name only, so "Nightly" becomes the task
+            ' "Nightly (ConfigSafe)" and the box keeps the typed name.
+            AddTask(TxtTaskName.Text & " (ConfigSafe)")
+            ' A time or weekday that AddTask refused has disabled OK; the dialog then stays open so
+            ' that it can be corrected.
+            If Not OK_Button.Enabled Then Exit Sub
             OK_Button.Enabled = False
             ' This empties the task name, and that TextChanged event leaves the trigger group
             ' alone, so the next two lines are what disable the groups.
             ResetSchedTriggerRadioBtn()
             GrpSelectTrigger.Enabled = False
             GrpSelectDateTime.Enabled = False
-            ' AddTask shows its own errors and never throws, so the result is OK whether or not
-            ' the task was saved.
+            ' AddTask shows its own errors and never throws, so apart from a refused time or
+            ' weekday the result is OK whether or not the task was saved.
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         End If

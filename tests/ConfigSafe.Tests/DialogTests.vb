@@ -48,26 +48,34 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub RestoreOffersOnlyStoredSnapshotsAndWritesTheChosenOneBack()
+    Public Sub RestoreOffersOnlyStoredSnapshotsPreselectsTheLastViewedOneAndWritesItBack()
         Dim folder As String = NewDataFolder()
         SetTestKey("Blue")
         Dim engine = NewEngine()
+        TakeSnapshot(engine, "Mon")
+        SetTestKey("Green")
         TakeSnapshot(engine, "Monday")
         SetTestKey("Red")
         Dim form As FrmIntrusionIdentikit = NewMainForm(folder)
+        Dim program As FrmIntrusionIdentikit = Global.ConfigSafe.My.MyProject.Forms.FrmIntrusionIdentikit
         Dim offered As String() = Nothing
 
-        AnswerBoxes(Sub() ClickOn(form, "ToolStripRestoreSystemSnapshot_Click"),
-                    Sub(box)
-                        Dim dialog As DialogRestoreSnapshot = box
-                        offered = Names(dialog.SnapshotList.Items)
-                        dialog.SnapshotList.SelectedIndex = 0
-                        ClickOn(dialog, "OK_Button_Click")
-                    End Sub)
+        ' The last viewed snapshot, "Mon", is chosen by its whole name, not "Monday" that starts with it.
+        program.LastSelectedViewSnapshot = "Mon"
+        Try
+            AnswerBoxes(Sub() ClickOn(form, "ToolStripRestoreSystemSnapshot_Click"),
+                        Sub(box)
+                            Dim dialog As DialogRestoreSnapshot = box
+                            offered = Names(dialog.SnapshotList.Items)
+                            ClickOn(dialog, "OK_Button_Click")
+                        End Sub)
+        Finally
+            program.LastSelectedViewSnapshot = ""
+        End Try
 
-        Assert.Equal({"Monday"}, offered)
+        Assert.Equal({"Monday", "Mon"}, offered)
         Assert.Equal("Blue", My.Computer.Registry.GetValue(TestKey & "\Sub", "Color", Nothing))
-        Assert.NotEqual("", engine.GetSnapshotProperty("Monday", "RestoreTime"))
+        Assert.NotEqual("", engine.GetSnapshotProperty("Mon", "RestoreTime"))
     End Sub
 
     <Fact>
@@ -122,11 +130,14 @@ Public Class DialogTests
         Assert.Equal({"Custom Policy", "Default Policy"}, Names(dialog.CmbPolicyDoc.Items))
 
         dialog.TxtMngProStoreLoc.Text = store
-        dialog.TxtMngProMaxSnap.Text = "5"
         dialog.CmbPolicyDoc.Text = "Default Policy"
+        Dim engine As CSCOMOBJECTLib.SnapshotManager = CreateObject("CSComObject.SnapshotManager")
+        dialog.TxtMngProMaxSnap.Text = "five"
+        Assert.Contains("must be a whole number", AnswerNextBox(DialogResult.OK, Sub() ClickOn(dialog, "OK_Button_Click")))
+        Assert.NotEqual(store, engine.GetProfileProperty("DefStoreLocation"))
+        dialog.TxtMngProMaxSnap.Text = "5"
         ClickOn(dialog, "OK_Button_Click")
 
-        Dim engine As CSCOMOBJECTLib.SnapshotManager = CreateObject("CSComObject.SnapshotManager")
         Assert.Equal(store, engine.GetProfileProperty("DefStoreLocation"))
         Assert.Equal(5, CInt(engine.GetProfileProperty("MaxShaphots")))
         Assert.Equal("Default Policy", engine.GetProfileProperty("DefPlicyDoc"))
@@ -177,7 +188,7 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub ScheduleRefusesAnHourOver23AndSavesNothing()
+    Public Sub ScheduleRefusingAnHourOver23OrAMissingWeekdaySavesNothingAndStaysOpen()
         Dim dialog As DialogSchedule = NewSchedule("Nightly", "24")
         dialog.TxtPassword.Text = "secret"
 
@@ -186,7 +197,21 @@ Public Class DialogTests
                                           Sub(box) box.DialogResult = DialogResult.OK)
 
         Assert.Contains("The hour must be from 0 to 23.", shown)
+        Assert.DoesNotContain("could not be created", shown)
         Assert.Empty(New Scheduler().Tasks)
+        Assert.False(dialog.OK_Button.Enabled)
+        Assert.Equal("Nightly", dialog.TxtTaskName.Text)
+
+        dialog.CmbDayOfTheWeek.SelectedIndex = -1
+        dialog.CmbHours.SelectedIndex = 5
+        Assert.Contains("Please choose a day of the week.", AnswerNextBox(DialogResult.OK, Sub() ClickOn(dialog, "OK_Button_Click")))
+        Assert.Empty(New Scheduler().Tasks)
+        Assert.False(dialog.OK_Button.Enabled)
+
+        dialog.CmbDayOfTheWeek.SelectedIndex = 2
+        ClickOn(dialog, "OK_Button_Click")
+        Dim trigger As WeeklyTrigger = New Scheduler().Tasks("Nightly (ConfigSafe)").Triggers.Single()
+        Assert.Equal("5:30 Tuesday", trigger.Hour & ":" & trigger.Minute & " " & trigger.WeekDays.ToString())
     End Sub
 
     <Fact>
@@ -329,6 +354,7 @@ Public Class DialogTests
         Assert.Equal({"doc"}, Names(editor.LstFileFilters.Items))
         ClickOn(editor, "BtnClearFileFilter_Click")
         Assert.Empty(editor.LstFileFilters.Items)
+        Assert.False(editor.OK_Button.Enabled)
         editor.RdoAll.Checked = True
         Assert.Equal({"All files"}, Names(editor.LstFileFilters.Items))
         editor.RdoOthers.Checked = True
