@@ -1,5 +1,5 @@
 // STAND-IN for the native COM engine CSComObject.dll, which cannot be had here (and there is no
-// COM). It implements the interop interfaces of 002_CSCOMOBJECTLib for what ConfigSafe calls, on
+// COM). It implements the interop interfaces of CSCOMOBJECTLib for what ConfigSafe calls, on
 // this machine's own data: the registry as Mono keeps it and the folders named in the policies.
 // Its files live in the folder named by CSCOMOBJECT_DATA, else CSComObject under the local
 // application data. Members that ConfigSafe never calls throw NotSupportedException.
