@@ -16,31 +16,31 @@ namespace CSCOMOBJECTLib
         /// </summary>
         public int m_dwCookie;
         
-        public void ProcessStart(ushort a)
+        public void ProcessStart(ushort ProcessType)
         {
             // Every advised sink receives every event, so a sink holding a handler for another
             // event ignores this call.
             if (m_ProcessStartDelegate != null) 
             {
-                m_ProcessStartDelegate(a);
+                m_ProcessStartDelegate(ProcessType);
                 return;
             } 
         }
         
-        public void SetProgress(ushort a, string b)
+        public void SetProgress(ushort Progress, string TextMessage)
         {
             if (m_SetProgressDelegate != null) 
             {
-                m_SetProgressDelegate(a, b);
+                m_SetProgressDelegate(Progress, TextMessage);
                 return;
             } 
         }
         
-        public void ProcessStop(ushort a, string b)
+        public void ProcessStop(ushort Status, string ErrorMessage)
         {
             if (m_ProcessStopDelegate != null) 
             {
-                m_ProcessStopDelegate(a, b);
+                m_ProcessStopDelegate(Status, ErrorMessage);
                 return;
             } 
         }
