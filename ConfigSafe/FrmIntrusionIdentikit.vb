@@ -21,8 +21,8 @@ Public Class FrmIntrusionIdentikit
     ''' Written as the Ver attribute of CS2007Info.xml and compared with getVerNum at load.
     ''' </summary>
     Dim VersionNum As String = "8.6.3" 'Version Number
-    Private ElementStroeLocation As String 'the location for elementgroup.
-    Private DifferenceStroeLocation As String 'the location for difference.
+    Private ElementStoreLocation As String 'the location for elementgroup.
+    Private DifferenceStoreLocation As String 'the location for difference.
     Private LastSelectedCompareSnapshot As String 'a global var used by compare differences to save last selected snapshot.
     ''' <summary>
     ''' Holds one fnList per entry in LstDifferences. Both are cleared together, so a double-click
@@ -94,7 +94,7 @@ Public Class FrmIntrusionIdentikit
     Dim CompareDiffSnapshotNameCmb As String = ""
     Dim CompareDiffSnapshotNameLst As String = ""
     'for items in tree view
-    Private LstMySnapshot As CSCOMOBJECTLib.Snapshot 'Declare a Profile 
+    Private LstMySnapshot As CSCOMOBJECTLib.Snapshot 'Declare a Snapshot 
     Private LstMyElementGroup As CSCOMOBJECTLib.ElementGroup
     ''' <summary>
     ''' Shared by LoadTreeViewSysRptCompare and CompareElements, so both compare sides open the same
@@ -107,15 +107,14 @@ Public Class FrmIntrusionIdentikit
 
 #Region " Windows フォーム デザイナで生成されたコード "
     ''' <summary>
-    ''' Pairs a compare result file with the tree node text it came from. Callers pass (file, node
-    ''' text). The constructor stores the second argument as the display text and the first as the
-    ''' file, so realNodeName gives the node text and realHiddenFN gives the file.
+    ''' Pairs a compare result file with the tree node text it came from: realNodeName gives the
+    ''' node text and realHiddenFN gives the file.
     ''' </summary>
     Class fnList
-        Private displayNodeText, hidenFilename As String
-        Public Sub New(ByVal nName As String, ByVal hName As String)
-            displayNodeText = hName
-            hidenFilename = nName
+        Private displayNodeText, hiddenFilename As String
+        Public Sub New(ByVal fileName As String, ByVal nodeText As String)
+            displayNodeText = nodeText
+            hiddenFilename = fileName
         End Sub
 
         Public ReadOnly Property realNodeName() As String
@@ -126,7 +125,7 @@ Public Class FrmIntrusionIdentikit
 
         Public ReadOnly Property realHiddenFN() As String
             Get
-                Return hidenFilename
+                Return hiddenFilename
             End Get
         End Property
 
@@ -316,8 +315,8 @@ Public Class FrmIntrusionIdentikit
                 End If
 
                 ' Set the Element File Location
-                ElementStroeLocation = CurrentPath & "\csworkingdir\Element"
-                DifferenceStroeLocation = CurrentPath & "\csworkingdir\Difference"
+                ElementStoreLocation = CurrentPath & "\csworkingdir\Element"
+                DifferenceStoreLocation = CurrentPath & "\csworkingdir\Difference"
 
                 ' The value passed to SetInstallPath is 1, or 0 when NoKeyPermission.txt sits
                 ' beside the module.
@@ -383,24 +382,24 @@ Public Class FrmIntrusionIdentikit
         Dim tmpCount As Short
         Dim currentVerNum As String
         Dim tmpFilename As String
-        Dim TrystableXML As XmlDocument
+        Dim installerXML As XmlDocument
 
         TxtStatus.Text = ObjPath
         tmpFilename = TxtStatus.Text + "CS2007Info.xml"
         If My.Computer.FileSystem.FileExists(tmpFilename) = False Then Return Nothing
 
         Try
-            TrystableXML = New XmlDocument
-            TrystableXML.Load(tmpFilename)
+            installerXML = New XmlDocument
+            installerXML.Load(tmpFilename)
         Catch ex As Exception
-            TrystableXML = Nothing
+            installerXML = Nothing
             currentVerNum = Nothing
             Return currentVerNum
         End Try
 
         Dim theXMLNode As XmlNode = Nothing
         tmpCount = 0
-        For Each theXMLNode In TrystableXML.Item("InstallerData")
+        For Each theXMLNode In installerXML.Item("InstallerData")
             tmpCount += 1
         Next
 
@@ -415,7 +414,7 @@ Public Class FrmIntrusionIdentikit
             ListViewPermissionList.Items.Clear()
             ListViewValueSet.Items.Clear()
 
-            For Each oneXMLNode In TrystableXML.Item("InstallerData")
+            For Each oneXMLNode In installerXML.Item("InstallerData")
                 If oneXMLNode.Name = "ApplicationInfo" Then
                     Dim tmpListViewItem As New ListViewItem
                     If oneXMLNode.Attributes.Count > 0 Then
@@ -447,7 +446,7 @@ Public Class FrmIntrusionIdentikit
         CSV8batch = CSV8path + "ConfigSafeV8.bat"
         If Not System.IO.File.Exists(CSV8batch) Then
             Dim objWriter As System.IO.StreamWriter = System.IO.File.CreateText(CSV8batch)
-            objWriter.WriteLine("cd " + CSV8bin.ToString)
+            objWriter.WriteLine("cd " + CSV8bin)
             objWriter.WriteLine("CSBPEPlugin.exe")
             objWriter.Flush()
             objWriter.Close()
@@ -686,18 +685,14 @@ Public Class FrmIntrusionIdentikit
     ''' <remarks></remarks>
     Private Sub LoadTreeViewSysRptCompare()
         Dim ElementIndex As Integer
-        Dim tmpGroupIndex As Integer
 
         TreeViewSysRptCompare.Nodes.Clear()
         If RadRegstry.Checked Then
-            tmpGroupIndex = 2
-            ElementGroupIndex = tmpGroupIndex + 1
+            ElementGroupIndex = CSCOMOBJECTLib.ElementGroupTypeEnum.Reginfo
         ElseIf RadQuickWatch.Checked Then
-            tmpGroupIndex = 0
-            ElementGroupIndex = tmpGroupIndex + 1
+            ElementGroupIndex = CSCOMOBJECTLib.ElementGroupTypeEnum.QuickWatch
         ElseIf RadFileFolder.Checked Then
-            tmpGroupIndex = 1
-            ElementGroupIndex = tmpGroupIndex + 1
+            ElementGroupIndex = CSCOMOBJECTLib.ElementGroupTypeEnum.Dirinfo
         End If
         ' The snapshot name comes from TxtSysRpeComparegetHive, so callers set it first. The close
         ' at the end lets go of that same snapshot, also when it was opened from a browsed file.
@@ -710,8 +705,8 @@ Public Class FrmIntrusionIdentikit
         TreeViewSysRptCompare.Nodes.Add(elementGroupLabel)
         Dim tmpElementCount As Integer = LstMyElementGroup.GetElementCount()
         For ElementIndex = 0 To tmpElementCount - 1
-            Dim elementNodeLable As String = LstMyElementGroup.GetElementName(ElementIndex)
-            TreeViewSysRptCompare.Nodes(0).Nodes.Add(elementNodeLable)
+            Dim elementNodeLabel As String = LstMyElementGroup.GetElementName(ElementIndex)
+            TreeViewSysRptCompare.Nodes(0).Nodes.Add(elementNodeLabel)
         Next
 
         TreeViewSysRptCompare.ExpandAll()
@@ -762,11 +757,11 @@ Public Class FrmIntrusionIdentikit
 
         Dim MyElementCmb As CSCOMOBJECTLib.Element = Nothing 'Declare a Element 
         Dim myElementGroupCmb As CSCOMOBJECTLib.ElementGroup
-        Dim mySnapshotCmb As CSCOMOBJECTLib.Snapshot 'Declare a Profile 
+        Dim mySnapshotCmb As CSCOMOBJECTLib.Snapshot 'Declare a Snapshot 
         Dim hasOne As Boolean
 
-        If Not IO.Directory.Exists(DifferenceStroeLocation) Then
-            IO.Directory.CreateDirectory(DifferenceStroeLocation)
+        If Not IO.Directory.Exists(DifferenceStoreLocation) Then
+            IO.Directory.CreateDirectory(DifferenceStoreLocation)
         End If
 
         ' Creates the element group from the selected snapshot to compare
@@ -776,7 +771,7 @@ Public Class FrmIntrusionIdentikit
         CompareDiffSnapshotNameCmb = tmpSnapname
 
         Dim tmpSnapnameFrmTree As String = LstSnapshotList.Text
-        LstMySnapshot = mySnapshotComobj.CreateSnapshotInstance(tmpSnapnameFrmTree, 0) 'Create a Profile Instance
+        LstMySnapshot = mySnapshotComobj.CreateSnapshotInstance(tmpSnapnameFrmTree, 0) 'Create a Snapshot Instance
         LstMyElementGroup = LstMySnapshot.CreateElementGroupInstance(ElementGroupIndex)
         CompareDiffSnapshotNameLst = tmpSnapnameFrmTree
 
@@ -812,8 +807,8 @@ Public Class FrmIntrusionIdentikit
                     ' Processes the element group list (Real element). -1 stays when the element
                     ' is not found.
                     elementIndexLst = -1
-                    Dim tmpccountLst As Integer = LstMyElementGroup.GetElementCount()
-                    For I = 0 To tmpccountLst - 1 Step 1
+                    Dim ElementCountLst As Integer = LstMyElementGroup.GetElementCount()
+                    For I = 0 To ElementCountLst - 1 Step 1
                         Dim ElementNameLst As String = LstMyElementGroup.GetElementName(I)
                         If ElementNameLst = oneNode.Text Then
                             elementIndexLst = I
@@ -840,7 +835,7 @@ Public Class FrmIntrusionIdentikit
                     Dim SelectedElementFromTreeView As CSCOMOBJECTLib.Element = LstMyElementGroup.CreateElementInstanceByIdx(elementIndexLst)
                     ' TxtStatus.Text holds the new result file path. It is read by SaveDifference,
                     ' by fnList and by the Execute call below.
-                    TxtStatus.Text = mySnapshotComobj.GetUniqueFileName("XML", DifferenceStroeLocation)
+                    TxtStatus.Text = mySnapshotComobj.GetUniqueFileName("XML", DifferenceStoreLocation)
                     ' The first combo entry is compared against the live system with an empty data
                     ' file path. Any other entry is compared against the combo snapshot's own data
                     ' file. LoadCmbSysRpeCompare fills the combo in order, so this depends on that
@@ -879,7 +874,7 @@ Public Class FrmIntrusionIdentikit
         If Not isGroupingChecked Then
             If isElementFound Then
                 Select Case ElementGroupIndex
-                    Case 3
+                    Case CSCOMOBJECTLib.ElementGroupTypeEnum.Reginfo
                         MsgBox(LocalRM.GetString("FrmIntrusionIdentikit.MSG_2"), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
                     Case Else
                         MsgBox(LocalRM.GetString("FrmIntrusionIdentikit.MSG_3"), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
@@ -965,14 +960,12 @@ Public Class FrmIntrusionIdentikit
     End Sub
 
     Private Sub ViewRegistry()
-        Dim iSwitch As Short
 
         ShowTabControl(4, 0)
         ViewRegistryTree.Nodes.Clear()
         ViewRegistryTree.Enabled = False
         ActionItemNum = NumViewRegistry
-        iSwitch = LiveSystemON
-        LoadSnapshotList(iSwitch)
+        LoadSnapshotList(LiveSystemON)
 
         LstSnapshotList.Enabled = True
         ViewRegistryTree.Enabled = False
@@ -1007,14 +1000,13 @@ Public Class FrmIntrusionIdentikit
         ViewRegistryTree.Nodes.Clear()
 
         Dim tmpSnapname As String = LstSnapshotList.SelectedItem
-        Dim myProfile As CSCOMOBJECTLib.Snapshot 'Declare a Profile 
-        myProfile = mySnapshotComobj.CreateSnapshotInstance(tmpSnapname, 0)
+        Dim mySnapshot As CSCOMOBJECTLib.Snapshot 'Declare a Snapshot 
+        mySnapshot = mySnapshotComobj.CreateSnapshotInstance(tmpSnapname, 0)
         TxtViewRegistrySnapshot.Text = LstSnapshotList.SelectedItem
         LastSelectedViewSnapshot = TxtViewRegistrySnapshot.Text
-        ' 2 + 1 gives group index 3, the same index LoadTreeViewSysRptCompare uses when RadRegstry
-        ' is checked.
-        Dim tmpInt As Integer = 2
-        MyElementGroup = myProfile.CreateElementGroupInstance(tmpInt + 1)
+        ' The registry group, the same one LoadTreeViewSysRptCompare opens when RadRegstry is
+        ' checked.
+        MyElementGroup = mySnapshot.CreateElementGroupInstance(CSCOMOBJECTLib.ElementGroupTypeEnum.Reginfo)
         Dim tmpElementGroupName As String = MyElementGroup.GetName()
 
         ViewRegSnapshotName = tmpSnapname
@@ -1056,8 +1048,8 @@ Public Class FrmIntrusionIdentikit
     ''' <remarks></remarks>
     Public Sub LoadViewRegistryTree()
         ' judge if the element store location is exist or not
-        If Not IO.Directory.Exists(ElementStroeLocation) Then
-            IO.Directory.CreateDirectory(ElementStroeLocation)
+        If Not IO.Directory.Exists(ElementStoreLocation) Then
+            IO.Directory.CreateDirectory(ElementStoreLocation)
         End If
 
         ListViewPermissionList.Items.Clear()
@@ -1082,14 +1074,14 @@ Public Class FrmIntrusionIdentikit
 
         If LstSnapshotList.SelectedIndex = 0 Then
             MyElement.SaveTextData(CSCOMOBJECTLib.ElementDataTypeEnum.Newsysdata, _
-            CSCOMOBJECTLib.ElementTextTypeEnum.XMLData, "", ElementStroeLocation, TxtRegPath.Text)
+            CSCOMOBJECTLib.ElementTextTypeEnum.XMLData, "", ElementStoreLocation, TxtRegPath.Text)
         Else
             MyElement.SaveTextData(CSCOMOBJECTLib.ElementDataTypeEnum.Snapshotdata, _
-            CSCOMOBJECTLib.ElementTextTypeEnum.XMLData, "", ElementStroeLocation, TxtRegPath.Text)
+            CSCOMOBJECTLib.ElementTextTypeEnum.XMLData, "", ElementStoreLocation, TxtRegPath.Text)
 
         End If
 
-        TxtRegPath.Text = ElementStroeLocation & "\" & TxtRegPath.Text
+        TxtRegPath.Text = ElementStoreLocation & "\" & TxtRegPath.Text
 
         If Not My.Computer.FileSystem.FileExists(TxtRegPath.Text) Then
             MsgBox(LocalRM.GetString("FrmIntrusionIdentikit.MSG_5"), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
@@ -1108,7 +1100,6 @@ Public Class FrmIntrusionIdentikit
         End Try
 
         ViewRegistryTree.Nodes.Clear()
-        Dim tmpCount As Short = 0
 
         Dim theXMLNode As XmlNode
         For Each theXMLNode In myXMLDoc.ChildNodes
@@ -1132,7 +1123,7 @@ Public Class FrmIntrusionIdentikit
 
         ' Processes LevelOne Nodes
         If oneNode.NodeType = XmlNodeType.XmlDeclaration And fromNode Is Nothing Then
-            oneTreeNode = ViewRegistryTree.Nodes.Add(oneNode.OuterXml.ToString)
+            oneTreeNode = ViewRegistryTree.Nodes.Add(oneNode.OuterXml)
             Exit Sub
         End If
 
@@ -1194,7 +1185,7 @@ Public Class FrmIntrusionIdentikit
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub ViewRegistryTree_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles ViewRegistryTree.AfterSelect
-        TxtRegPath.Text = ViewRegistryTree.SelectedNode.FullPath.ToString
+        TxtRegPath.Text = ViewRegistryTree.SelectedNode.FullPath
         Dim remRoot As String
 
         If TxtRegPath.Text.Contains("\") Then
@@ -1207,15 +1198,15 @@ Public Class FrmIntrusionIdentikit
 
         If LstSnapshotList.SelectedIndex = 0 Then
             MyElement.SaveTextData(CSCOMOBJECTLib.ElementDataTypeEnum.Newsysdata, _
-            CSCOMOBJECTLib.ElementTextTypeEnum.ValueList, TxtRegPath.Text, ElementStroeLocation, "ValueList.xml")
+            CSCOMOBJECTLib.ElementTextTypeEnum.ValueList, TxtRegPath.Text, ElementStoreLocation, "ValueList.xml")
         Else
             MyElement.SaveTextData(CSCOMOBJECTLib.ElementDataTypeEnum.Snapshotdata, _
-            CSCOMOBJECTLib.ElementTextTypeEnum.ValueList, TxtRegPath.Text, ElementStroeLocation, "ValueList.xml")
+            CSCOMOBJECTLib.ElementTextTypeEnum.ValueList, TxtRegPath.Text, ElementStoreLocation, "ValueList.xml")
 
         End If
 
         Dim tmpfilename As String
-        tmpfilename = ElementStroeLocation + "\ValueList.xml"
+        tmpfilename = ElementStoreLocation + "\ValueList.xml"
 
         If My.Computer.FileSystem.FileExists(tmpfilename) = False Then Exit Sub
         Dim myXMLDoc As XmlDocument
@@ -1255,13 +1246,13 @@ Public Class FrmIntrusionIdentikit
                         ' here, and the empty Catch below stops filling with the rows added so
                         ' far.
                         If oneXMLNode.Attributes.Count > 0 Then
-                            Dim oneXMLAttribue As XmlAttribute
+                            Dim oneXMLAttribute As XmlAttribute
 
-                            For Each oneXMLAttribue In oneXMLNode.Attributes
-                                If oneXMLAttribue.Name = "name" Then
-                                    tmpListViewItem.Text = oneXMLAttribue.Value
+                            For Each oneXMLAttribute In oneXMLNode.Attributes
+                                If oneXMLAttribute.Name = "name" Then
+                                    tmpListViewItem.Text = oneXMLAttribute.Value
                                 Else
-                                    tmpListViewItem.SubItems.Add(oneXMLAttribue.Value)
+                                    tmpListViewItem.SubItems.Add(oneXMLAttribute.Value)
                                 End If
                             Next
                         End If
@@ -1277,15 +1268,15 @@ Public Class FrmIntrusionIdentikit
                     For Each oneXMLNode In theXMLNode
                         Dim tmpLVItem As New ListViewItem
                         If oneXMLNode.Attributes.Count > 0 Then
-                            Dim oneXMLAttribue As XmlAttribute
+                            Dim oneXMLAttribute As XmlAttribute
 
-                            For Each oneXMLAttribue In oneXMLNode.Attributes
+                            For Each oneXMLAttribute In oneXMLNode.Attributes
                                 ' For permissions the "accessRight" attribute is the row text, and
                                 ' the remaining attributes fill the columns after it.
-                                If oneXMLAttribue.Name = "accessRight" Then
-                                    tmpLVItem.Text = oneXMLAttribue.Value
+                                If oneXMLAttribute.Name = "accessRight" Then
+                                    tmpLVItem.Text = oneXMLAttribute.Value
                                 Else
-                                    tmpLVItem.SubItems.Add(oneXMLAttribue.Value)
+                                    tmpLVItem.SubItems.Add(oneXMLAttribute.Value)
                                 End If
                             Next
                         End If

@@ -83,8 +83,8 @@ Module TestEnv
         FrmIntrusionIdentikit.ObjPath = folder & Path.DirectorySeparatorChar
         FrmIntrusionIdentikit.CurrentPath = folder
         FrmIntrusionIdentikit.RestorePath = Path.Combine(folder, "Restore")
-        SetPrivate(form, "ElementStroeLocation", folder & "\csworkingdir\Element")
-        SetPrivate(form, "DifferenceStroeLocation", folder & "\csworkingdir\Difference")
+        SetPrivate(form, "ElementStoreLocation", folder & "\csworkingdir\Element")
+        SetPrivate(form, "DifferenceStoreLocation", folder & "\csworkingdir\Difference")
         Return form
     End Function
 
