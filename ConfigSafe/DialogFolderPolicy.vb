@@ -41,7 +41,7 @@ Public Class DialogFolderPolicy
 
     Private Sub DialogFolderPolicy_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' Rows are removed on close so that a later load counts only the designer controls.
-        Call Clear_Pannels()
+        Call Clear_Panels()
     End Sub
 
     Private Sub Load_PolicyElements()
@@ -49,7 +49,7 @@ Public Class DialogFolderPolicy
         Dim ElementFilterName As String
         Dim ElementFilterList As String
         Dim ElementName As String
-        Dim ElementPannel As Panel
+        Dim ElementPanel As Panel
         Dim ElementFilterCount As Integer
         Dim ElementCount As Integer
         Dim Index As Integer
@@ -58,30 +58,30 @@ Public Class DialogFolderPolicy
 
         ' Every engine call uses the same policy name and category, so loading and saving act on
         ' the same list.
-        ElementCount = FrmIntrusionIdentikit.mySnapshotComobj.GetPolicyElementCount("Custom Policy", 2)
+        ElementCount = FrmIntrusionIdentikit.mySnapshotComobj.GetPolicyElementCount("Custom Policy", CSCOMOBJECTLib.ElementGroupTypeEnum.Dirinfo)
 
         For Index = 0 To ElementCount - 1
 
             ' build the folder  user interface
             ElementIndex = ElementIndex + 1
             ' ElementIndex is raised first, so the first row sits at top 175, not 150.
-            ElementPannel = Create_Pannel()
-            ElementName = FrmIntrusionIdentikit.mySnapshotComobj.GetPolicyElementName("Custom Policy", 2, Index)
-            FolderTBox = Create_Folder(ElementPannel, ElementName)
+            ElementPanel = Create_Panel()
+            ElementName = FrmIntrusionIdentikit.mySnapshotComobj.GetPolicyElementName("Custom Policy", CSCOMOBJECTLib.ElementGroupTypeEnum.Dirinfo, Index)
+            FolderTBox = Create_Folder(ElementPanel, ElementName)
 
             ' A NoSubFolder value of 0 means subfolders count, so the box is checked.
-            If FrmIntrusionIdentikit.mySnapshotComobj.GetPolicyElementProperty("Custom Policy", 2, ElementName, "NoSubFolder") = 0 Then
-                ChkBox = Create_SubFolder(ElementPannel, True)
+            If FrmIntrusionIdentikit.mySnapshotComobj.GetPolicyElementProperty("Custom Policy", CSCOMOBJECTLib.ElementGroupTypeEnum.Dirinfo, ElementName, "NoSubFolder") = 0 Then
+                ChkBox = Create_SubFolder(ElementPanel, True)
             Else
-                ChkBox = Create_SubFolder(ElementPannel, False)
+                ChkBox = Create_SubFolder(ElementPanel, False)
             End If
 
             'build filetyp user interface
             ElementFilterList = ""
-            ElementFilterCount = FrmIntrusionIdentikit.mySnapshotComobj.GetPolicyElementFilterCount("Custom Policy", 2, ElementName)
+            ElementFilterCount = FrmIntrusionIdentikit.mySnapshotComobj.GetPolicyElementFilterCount("Custom Policy", CSCOMOBJECTLib.ElementGroupTypeEnum.Dirinfo, ElementName)
             If ElementFilterCount <> 0 Then
                 For i As Integer = 0 To ElementFilterCount - 1
-                    ElementFilterName = FrmIntrusionIdentikit.mySnapshotComobj.GetPolicyElementFilterName("Custom Policy", 2, ElementName, i)
+                    ElementFilterName = FrmIntrusionIdentikit.mySnapshotComobj.GetPolicyElementFilterName("Custom Policy", CSCOMOBJECTLib.ElementGroupTypeEnum.Dirinfo, ElementName, i)
                     ' Each engine filter name is wrapped whole, so "txt" is shown as " <txt>".
                     ElementFilterName = " <" + ElementFilterName + ">"
                     ElementFilterList = ElementFilterList + ElementFilterName
@@ -91,11 +91,11 @@ Public Class DialogFolderPolicy
                 ' so it writes no filters back.
                 ElementFilterList = LocalRM.GetString("DialogFolderPolicy.FILTER_ALL")
             End If
-            FiletypeTBox = Create_FileType(ElementPannel, ElementFilterList)
+            FiletypeTBox = Create_FileType(ElementPanel, ElementFilterList)
 
             'Add Click Event Handler to new control
 
-            AddHandler ElementPannel.Click, AddressOf ElementPannel_Click
+            AddHandler ElementPanel.Click, AddressOf ElementPanel_Click
             AddHandler FolderTBox.Click, AddressOf TB_Folder_Click
             AddHandler FolderTBox.Enter, AddressOf TBox_Enter
             AddHandler FolderTBox.Leave, AddressOf TBox_Leave
@@ -107,7 +107,7 @@ Public Class DialogFolderPolicy
         Next Index
     End Sub
 
-    Private Sub Clear_Pannels()
+    Private Sub Clear_Panels()
         ' The bound is read once, and the item at IniElementCount is removed each time because
         ' later rows shift down into that index. Disposing a row removes it from the form and
         ' frees its controls.
@@ -123,7 +123,7 @@ Public Class DialogFolderPolicy
 
     Private Sub Add_PolicyElements()
         Dim ChkBox As CheckBox
-        Dim ElementPannel As Panel
+        Dim ElementPanel As Panel
         Dim ElementName As String = ""
 
         'Get element name 
@@ -133,11 +133,11 @@ Public Class DialogFolderPolicy
             ' again below.
             OK_Button.Enabled = False
             ElementIndex = ElementIndex + 1
-            ElementPannel = Me.Create_Pannel
-            Dim NewFolder As TextBox = Me.Create_Folder(ElementPannel, ElementName)
+            ElementPanel = Me.Create_Panel
+            Dim NewFolder As TextBox = Me.Create_Folder(ElementPanel, ElementName)
             ' New rows start unchecked, so they are saved with NoSubFolder set to 1.
-            ChkBox = Me.Create_SubFolder(ElementPannel, False)
-            Dim NewFiletype As TextBox = Me.Create_FileType(ElementPannel, "")
+            ChkBox = Me.Create_SubFolder(ElementPanel, False)
+            Dim NewFiletype As TextBox = Me.Create_FileType(ElementPanel, "")
             ' Set before the editor opens. The text is read afterwards whatever the editor
             ' returns.
             CurrentFiletype = NewFiletype
@@ -153,7 +153,7 @@ Public Class DialogFolderPolicy
             BtnEdit.Enabled = False
             OK_Button.Enabled = True
             'Add Click Event Handler to new control
-            AddHandler ElementPannel.Click, AddressOf ElementPannel_Click
+            AddHandler ElementPanel.Click, AddressOf ElementPanel_Click
             AddHandler NewFolder.Click, AddressOf TB_Folder_Click
             AddHandler NewFolder.Enter, AddressOf TBox_Enter
             AddHandler NewFolder.Leave, AddressOf TBox_Leave
@@ -206,23 +206,21 @@ Public Class DialogFolderPolicy
         BtnEdit.Enabled = False
     End Sub
 
-    Private Function Create_Pannel() As Panel
-        Dim ElementPannel As New Panel
-        ElementPannel = New System.Windows.Forms.Panel()
-        ElementPannel.Left = 10
-        ElementPannel.Width = 750
-        ElementPannel.Height = 25
-        ElementPannel.BackColor = Color.RoyalBlue
+    Private Function Create_Panel() As Panel
+        Dim ElementPanel As New Panel
+        ElementPanel.Left = 10
+        ElementPanel.Width = 750
+        ElementPanel.Height = 25
+        ElementPanel.BackColor = Color.RoyalBlue
         ' Rows are stacked by count. For example, the third row has top 150 + 25 * 3 = 225.
-        ElementPannel.Top = 150 + 25 * ElementIndex
-        ElementPannel.Cursor = Cursors.Default
-        Me.Controls.Add(ElementPannel)
-        Create_Pannel = ElementPannel
+        ElementPanel.Top = 150 + 25 * ElementIndex
+        ElementPanel.Cursor = Cursors.Default
+        Me.Controls.Add(ElementPanel)
+        Create_Panel = ElementPanel
     End Function
 
-    Private Function Create_Folder(ByVal ElementPannel As Panel, ByVal ElementName As String) As TextBox
+    Private Function Create_Folder(ByVal ElementPanel As Panel, ByVal ElementName As String) As TextBox
         Dim FolderTextBox As New TextBox
-        FolderTextBox = New System.Windows.Forms.TextBox()
         FolderTextBox.Left = 5
         FolderTextBox.Width = 390
         FolderTextBox.Text = ElementName
@@ -233,27 +231,24 @@ Public Class DialogFolderPolicy
         FolderTextBox.Cursor = Cursors.Default
         ' Child order is folder (0), checkbox (1), filter box (2). The click handlers and
         ' OK_Button_Click look children up by these indexes.
-        ElementPannel.Controls.Add(FolderTextBox)
+        ElementPanel.Controls.Add(FolderTextBox)
         Create_Folder = FolderTextBox
     End Function
 
-    Private Function Create_SubFolder(ByVal ElementPannel As Panel, ByVal SubFolder As Boolean) As CheckBox
+    Private Function Create_SubFolder(ByVal ElementPanel As Panel, ByVal SubFolder As Boolean) As CheckBox
         Dim NewCheckbox As New CheckBox
-        NewCheckbox = New CheckBox
         NewCheckbox.Top = 2
         NewCheckbox.Left = 430
         NewCheckbox.Width = 20
         NewCheckbox.Height = 20
         NewCheckbox.Checked = SubFolder
-        ElementPannel.Controls.Add(NewCheckbox)
+        ElementPanel.Controls.Add(NewCheckbox)
         Create_SubFolder = NewCheckbox
     End Function
 
-    Private Function Create_FileType(ByVal ElementPannel As Panel, ByVal ElementFilterName As String) As TextBox
+    Private Function Create_FileType(ByVal ElementPanel As Panel, ByVal ElementFilterName As String) As TextBox
         Dim FiletypeTextBox As New TextBox
-        Dim value As New AutoCompleteStringCollection
 
-        FiletypeTextBox = New System.Windows.Forms.TextBox()
         FiletypeTextBox.Top = 2
         FiletypeTextBox.Left = 490
         FiletypeTextBox.Width = 250
@@ -262,11 +257,11 @@ Public Class DialogFolderPolicy
         FiletypeTextBox.ForeColor = Color.Black
         FiletypeTextBox.ReadOnly = True
         FiletypeTextBox.Cursor = Cursors.Default
-        ElementPannel.Controls.Add(FiletypeTextBox)
+        ElementPanel.Controls.Add(FiletypeTextBox)
         Create_FileType = FiletypeTextBox
     End Function
 
-    Private Sub ElementPannel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ElementPanel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         For i As Integer = IniElementCount To Me.Controls.Count - 1
             ' Only panel clicks match here. Clicks on a child text box arrive through the text box
             ' handlers.
@@ -307,7 +302,6 @@ Public Class DialogFolderPolicy
             End If
         Next
         Me.BtnDelete.Enabled = True
-        Dim MyCollection As New AutoCompleteStringCollection()
         CurrentFiletype = CType(sender, TextBox)
         CurrentFiletype.BackColor = Color.Red
         BtnEdit.Enabled = True
@@ -317,25 +311,23 @@ Public Class DialogFolderPolicy
     Private Sub TB_FileType_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         Dim Key As Char
         If Char.IsControl(e.KeyChar) Then Exit Sub
-        Dim Ok As String = vbCrLf
         Key = e.KeyChar
-        Key = Convert.ToChar(Convert.ToString(Key))
         Select Case Key
-            Case Convert.ToChar("/")
+            Case "/"c
                 MsgBox(String.Format(LocalRM.GetString("DialogFolderPolicy.MSG_1"), Key), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
-            Case Convert.ToChar("\")
+            Case "\"c
                 MsgBox(String.Format(LocalRM.GetString("DialogFolderPolicy.MSG_1"), Key), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
-            Case Convert.ToChar(":")
+            Case ":"c
                 MsgBox(String.Format(LocalRM.GetString("DialogFolderPolicy.MSG_1"), Key), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
-            Case Convert.ToChar("*")
+            Case "*"c
                 MsgBox(String.Format(LocalRM.GetString("DialogFolderPolicy.MSG_1"), Key), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
-            Case Convert.ToChar("?")
+            Case "?"c
                 MsgBox(String.Format(LocalRM.GetString("DialogFolderPolicy.MSG_1"), Key), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
-            Case Convert.ToChar("|")
+            Case "|"c
                 MsgBox(String.Format(LocalRM.GetString("DialogFolderPolicy.MSG_1"), Key), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
-            Case Convert.ToChar("<")
+            Case "<"c
                 MsgBox(String.Format(LocalRM.GetString("DialogFolderPolicy.MSG_1"), Key), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
-            Case Convert.ToChar(">")
+            Case ">"c
                 MsgBox(String.Format(LocalRM.GetString("DialogFolderPolicy.MSG_1"), Key), MsgBoxStyle.OkOnly, LocalRM.GetString("Program_Title"))
             Case Else
                 CurrentFiletype.SelectedText = Key
@@ -358,17 +350,17 @@ Public Class DialogFolderPolicy
 
         ' All elements are deleted and then rebuilt from the rows, so the saved order is the
         ' on-screen order and removed rows are not kept.
-        FrmIntrusionIdentikit.mySnapshotComobj.DeletePolicyElements("Custom Policy", 2)
+        FrmIntrusionIdentikit.mySnapshotComobj.DeletePolicyElements("Custom Policy", CSCOMOBJECTLib.ElementGroupTypeEnum.Dirinfo)
         For i As Integer = IniElementCount To Me.Controls.Count - 1
             ElementName = Me.Controls.Item(i).Controls.Item(0).Text
-            FrmIntrusionIdentikit.mySnapshotComobj.AddPolicyElement("Custom Policy", 2, ElementName)
+            FrmIntrusionIdentikit.mySnapshotComobj.AddPolicyElement("Custom Policy", CSCOMOBJECTLib.ElementGroupTypeEnum.Dirinfo, ElementName)
             ' The inverse of the load rule: checked is saved as 0.
             If (CType(Me.Controls.Item(i).Controls.Item(1), CheckBox)).Checked = True Then
                 SubFolder = 0
             Else
                 SubFolder = 1
             End If
-            FrmIntrusionIdentikit.mySnapshotComobj.SetPolicyElementProperty("Custom Policy", 2, ElementName, "NoSubFolder", SubFolder)
+            FrmIntrusionIdentikit.mySnapshotComobj.SetPolicyElementProperty("Custom Policy", CSCOMOBJECTLib.ElementGroupTypeEnum.Dirinfo, ElementName, "NoSubFolder", SubFolder)
             FileFilter = CType(Me.Controls.Item(i).Controls.Item(2), TextBox).Text
             Call Parse_FileType(FileFilter, ElementName)
         Next
@@ -378,14 +370,13 @@ Public Class DialogFolderPolicy
 
 
     Private Sub Parse_FileType(ByVal FileFilters As String, ByVal Folder As String)
-        Dim list As String = FileFilters
         Dim FilterValue As String
         Dim SplitValue() As String
         Dim myEnum As System.Collections.IEnumerator
         Dim myChar() As Char = New Char(0) {">"c}
         ' The display text " <a> <b>" splits on ">" into " <a", " <b" and "". The first two become
         ' "a" and "b", and the trailing empty piece adds nothing.
-        SplitValue = list.Split(myChar)
+        SplitValue = FileFilters.Split(myChar)
         myEnum = SplitValue.GetEnumerator
         FilterValue = ""
         Do While myEnum.MoveNext
@@ -393,10 +384,10 @@ Public Class DialogFolderPolicy
             If FilterValue <> LocalRM.GetString("DialogFolderPolicy.FILTER_ALL") Then
                 If FilterValue.StartsWith(" ") And FilterValue.Length > 2 Then
                     FilterValue = FilterValue.Substring(2)
-                    FrmIntrusionIdentikit.mySnapshotComobj.AddPolicyElementFilter("Custom Policy", 2, Folder, FilterValue)
+                    FrmIntrusionIdentikit.mySnapshotComobj.AddPolicyElementFilter("Custom Policy", CSCOMOBJECTLib.ElementGroupTypeEnum.Dirinfo, Folder, FilterValue)
                 ElseIf FilterValue.StartsWith("<") And FilterValue.Length > 1 Then
                     FilterValue = FilterValue.Substring(1)
-                    FrmIntrusionIdentikit.mySnapshotComobj.AddPolicyElementFilter("Custom Policy", 2, Folder, FilterValue)
+                    FrmIntrusionIdentikit.mySnapshotComobj.AddPolicyElementFilter("Custom Policy", CSCOMOBJECTLib.ElementGroupTypeEnum.Dirinfo, Folder, FilterValue)
                 End If
             End If
         Loop
