@@ -48,17 +48,17 @@ Public Class DialogFileFilterEditor
         ' and a trailing empty piece. Leading " <" is cut by Substring(2), a bare "<" by
         ' Substring(1), and pieces too short to hold a name are dropped. For example, " <txt>
         ' <doc>" loads as "txt" and "doc".
-        aryItems = FileFilters.Split(New Char() {CChar(">")})
+        aryItems = FileFilters.Split(New Char() {">"c})
         vItem = aryItems.GetEnumerator
         While vItem.MoveNext()
             Filter = vItem.Current.ToString
             If Filter = LocalRM.GetString("DialogFilePolicy.FILTER_ALL") Then
                 'do nothing
             Else
-                If Filter.StartsWith(CStr(" ")) And Filter.Length > 2 Then
+                If Filter.StartsWith(" ") And Filter.Length > 2 Then
                     Filter = Filter.Substring(2)
                     LstFileFilters.Items.Add(Filter)
-                ElseIf Filter.StartsWith(CStr("<")) And Filter.Length > 1 Then
+                ElseIf Filter.StartsWith("<") And Filter.Length > 1 Then
                     Filter = Filter.Substring(1)
                     LstFileFilters.Items.Add(Filter)
                 End If
@@ -215,26 +215,23 @@ Public Class DialogFileFilterEditor
         ' Let control characters through.
         If Char.IsControl(e.KeyChar) Then Exit Sub
 
-        Dim strAddString As String = vbCrLf
-
         Dim kvKey As Char
         kvKey = e.KeyChar
-        kvKey = CChar(CStr(kvKey))
         ' "<" and ">" are the delimiters of the stored filter text, so rejecting them here keeps
         ' each typed name readable by Load_FileFilters.
         Select Case kvKey
-            Case CChar("/") : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
-            Case CChar("\") : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
-            Case CChar(":") : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
-            Case CChar("*") : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
-            Case CChar("?") : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
-            Case CChar("|") : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
-            Case CChar("<") : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
-            Case CChar(">") : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
+            Case "/"c : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
+            Case "\"c : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
+            Case ":"c : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
+            Case "*"c : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
+            Case "?"c : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
+            Case "|"c : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
+            Case "<"c : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
+            Case ">"c : MsgBox(String.Format(LocalRM.GetString("DialogFilePolicy.MSG_1"), kvKey), , LocalRM.GetString("Program_Title"))
             Case Else
                 ' Every key is marked handled below, so allowed characters are inserted here by
                 ' hand, replacing any selected text.
-                TxtFilterName.SelectedText = CStr(kvKey)
+                TxtFilterName.SelectedText = kvKey
 
         End Select
 
