@@ -57,12 +57,12 @@ Public Class DialogRestoreSnapshot
 
         For compteur = 0 To FrmIntrusionIdentikit.mySnapshotComobj.GetSnapshotCount - 1
 
-            Dim Class_Name As String
+            Dim SnapshotName As String
 
-            Class_Name = FrmIntrusionIdentikit.mySnapshotComobj.GetSnapshotName(compteur)
+            SnapshotName = FrmIntrusionIdentikit.mySnapshotComobj.GetSnapshotName(compteur)
             ' Items keep the snapshot object's index order. Item 0 is then removed after the loop
             ' as the current snapshot.
-            Me.SnapshotList.Items.Insert(compteur, Class_Name)
+            Me.SnapshotList.Items.Insert(compteur, SnapshotName)
 
         Next
 

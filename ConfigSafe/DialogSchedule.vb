@@ -22,7 +22,7 @@ Public Class DialogSchedule
         TxtPassword.Text = ""
         ' The account defaults to the current user. The password always starts empty and must be
         ' typed in.
-        TxtUserName.Text = Environment.UserName.ToString()
+        TxtUserName.Text = Environment.UserName
 
         ' Clears any trigger and the name, so OK and the trigger group stay disabled until a name
         ' is typed.
@@ -53,11 +53,11 @@ Public Class DialogSchedule
             newTask.Comment = "Snapshot Schedule"
             newTask.Creator = TxtUserName.Text
 
-            ' Throw the task away if it runs too long. In this case, run for 1 hour maximum.
             newTask.Flags = TaskFlags.Interactive
 
-            ' Set the priority to High
+            ' Throw the task away if it runs too long. In this case, run for 1 hour maximum.
             newTask.MaxRunTime = New TimeSpan(1, 0, 0)
+            ' Set the priority to High
             newTask.Priority = System.Diagnostics.ProcessPriorityClass.High
 
             ' Set the working directory

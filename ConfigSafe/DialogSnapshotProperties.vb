@@ -5,13 +5,13 @@ Public Class DialogSnapshotProperties
     ''' </summary>
     Private Sub DialogSnapshotProperties_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Load the snapshot list
-        Call LoadLstMngSnapshot()
+        Call LoadLstSnapshotList()
     End Sub
 
     ''' <summary>
     ''' This event select a snapshot property
     ''' </summary>
-    Private Sub LstMngSnapshot_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LstSnapshotList.SelectedIndexChanged
+    Private Sub LstSnapshotList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LstSnapshotList.SelectedIndexChanged
         'Select the correct snapshot
         Me.TxtMngSnpName.Text = Me.LstSnapshotList.SelectedItem
 
@@ -33,7 +33,7 @@ Public Class DialogSnapshotProperties
     ''' <summary>
     ''' This method loads a snapshot list box
     ''' </summary>
-    Private Sub LoadLstMngSnapshot()
+    Private Sub LoadLstSnapshotList()
         'Reset the listbox
         Me.LstSnapshotList.Items.Clear()
 
@@ -42,12 +42,12 @@ Public Class DialogSnapshotProperties
         'Load all the snapshot names to the list box
         For compteur = 0 To FrmIntrusionIdentikit.mySnapshotComobj.GetSnapshotCount - 1
 
-            Dim Class_Name As String
+            Dim SnapshotName As String
 
-            Class_Name = FrmIntrusionIdentikit.mySnapshotComobj.GetSnapshotName(compteur)
+            SnapshotName = FrmIntrusionIdentikit.mySnapshotComobj.GetSnapshotName(compteur)
             ' Inserting at the loop index into a cleared list keeps each list index equal to the
             ' snapshot index.
-            Me.LstSnapshotList.Items.Insert(compteur, Class_Name)
+            Me.LstSnapshotList.Items.Insert(compteur, SnapshotName)
 
         Next
     End Sub
