@@ -2,9 +2,10 @@ Imports System.Reflection
 Imports TaskScheduler
 
 ''' <summary>
-''' The dialogs' jobs (7 to 15, 17), each through the dialog's own handlers, from the main form's
-''' toolbar where the program opens it there, with the engine and task scheduler stand-ins; and the
-''' rules those jobs rest on.
+''' The dialogs (take, restore and delete snapshot, schedule, delete schedule, settings, properties,
+''' folder policy, file filters, about), each through its own handlers, from the main form's toolbar
+''' where the program opens it there, with the engine and task scheduler stand-ins; and the rules
+''' they rest on.
 ''' </summary>
 Public Class DialogTests
     Implements IDisposable

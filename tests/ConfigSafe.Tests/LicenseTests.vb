@@ -1,7 +1,7 @@
 Imports ConfigSafe
 
 ''' <summary>
-''' Jobs 1 to 3: the validator that LicenseProcess asks refuses both keys it tries and sets the flag
+''' The start, licence form and trial notice: the validator that LicenseProcess asks refuses both keys it tries and sets the flag
 ''' that sends LicenseProcess to its licence message; the licence form refuses a typed key; the
 ''' trial notice reports the button used.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The main window's jobs (4, 5, 6, 16), through the form's own handlers with the engine stand-in.
+''' The main window's setup, view, compare and help, through the form's own handlers with the engine stand-in.
 ''' </summary>
 Public Class MainWindowTests
     Implements IDisposable
